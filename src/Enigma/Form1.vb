@@ -51,10 +51,11 @@ Public Class Form1
             GetNameOpenE1 = OpenFileDialog1.FileName
             ppoz = 0
             Rappend = 0
-            ' This finds the last backslash. For "D:\docs\a.txt", ppoz ends at 7, so SelectedPath
-            ' is "D:\docs\" and GetNameOpenE2 is "a.txt". If there is no backslash, ppoz stays 0.
-            While Not GetNameOpenE1.IndexOf("\", Rappend) = -1
-                ppoz = GetNameOpenE1.IndexOf("\", Rappend)
+            ' This finds the last path separator. For "D:\docs\a.txt", ppoz ends at 7, so
+            ' SelectedPath is "D:\docs\" and GetNameOpenE2 is "a.txt". If there is no separator,
+            ' ppoz stays 0.
+            While Not GetNameOpenE1.IndexOf(IO.Path.DirectorySeparatorChar, Rappend) = -1
+                ppoz = GetNameOpenE1.IndexOf(IO.Path.DirectorySeparatorChar, Rappend)
                 Rappend = ppoz + 1
             End While
             GetNameOpenE2 = GetNameOpenE1.Substring(ppoz + 1)
@@ -68,7 +69,7 @@ Public Class Form1
 
 
 
-            ' SelectedPath always ends in a backslash here, so only a folder string exactly equal
+            ' SelectedPath always ends in a separator here, so only a folder string exactly equal
             ' to SysDR is refused.
             If Not SelectedPath = SysDR Then
                 If Not IO.File.Exists(SelectedPath & FileName & FileExe & ".eni") Then
@@ -209,10 +210,10 @@ Public Class Form1
             If Not FolderBrowserDialog1.SelectedPath = SysDR Then
                 PPoz = 0
                 PPoz2 = 0
-                ' This finds the last backslash in GetNameOpenD1, the same way the encrypt side
-                ' does.
-                Do Until GetNameOpenD1.IndexOf("\", PPoz2) = -1
-                    PPoz = GetNameOpenD1.IndexOf("\", PPoz2)
+                ' This finds the last path separator in GetNameOpenD1, the same way the encrypt
+                ' side does.
+                Do Until GetNameOpenD1.IndexOf(IO.Path.DirectorySeparatorChar, PPoz2) = -1
+                    PPoz = GetNameOpenD1.IndexOf(IO.Path.DirectorySeparatorChar, PPoz2)
                     PPoz2 = PPoz + 1
                 Loop
                 ' This drops the last 4 characters, so GetNameOpenD1 must be at least that long.

@@ -432,6 +432,7 @@ Module Module1
 
     Public Function GetSysDrive() As Integer
         Dim winPath As String = Environment.SystemDirectory
+        If winPath = "" Then winPath = Path.DirectorySeparatorChar
         SysDR = GetDirectoryRoot(GetDirectoryRoot(winPath))
     End Function
 
@@ -580,8 +581,8 @@ Module Module1
             Dim lastfindpathpos As Integer
             FindPathPos = 0
             lastfindpathpos = 0
-            While GetNameOpenD1.IndexOf("\", lastfindpathpos) <> -1
-                FindPathPos = GetNameOpenD1.IndexOf("\", lastfindpathpos)
+            While GetNameOpenD1.IndexOf(IO.Path.DirectorySeparatorChar, lastfindpathpos) <> -1
+                FindPathPos = GetNameOpenD1.IndexOf(IO.Path.DirectorySeparatorChar, lastfindpathpos)
                 lastfindpathpos = FindPathPos + 1
             End While
 
@@ -644,8 +645,8 @@ Module Module1
             Dim lastfindpathpos As Integer
             FindPathPos = 0
             lastfindpathpos = 0
-            While GetNameOpenD1.IndexOf("\", lastfindpathpos) <> -1
-                FindPathPos = GetNameOpenD1.IndexOf("\", lastfindpathpos)
+            While GetNameOpenD1.IndexOf(IO.Path.DirectorySeparatorChar, lastfindpathpos) <> -1
+                FindPathPos = GetNameOpenD1.IndexOf(IO.Path.DirectorySeparatorChar, lastfindpathpos)
                 lastfindpathpos = FindPathPos + 1
             End While
 

@@ -539,6 +539,7 @@ Err_pbExcelExport_Click:
         nFile = FreeFile()
 
         Try
+            Directory.CreateDirectory(sSchlDirectory)
             FileOpen(nFile, sSchlDirectory & "Enigma.txt", OpenMode.Append)
             PrintLine(nFile, Wert_Verschluesseln(sPwdMain, 3.456))
             PrintLine(nFile, Wert_Verschluesseln(sFaktor1, 4.921))
