@@ -101,12 +101,11 @@ Namespace Microsoft.Office.Interop.Excel
 
         Friend Sub Anzeigen()
             If dicZellen.Count = 0 Then Exit Sub
+            Dim nSpalten As Integer = dicZellen.Keys.Max(Function(p) p.X)
             For nZeile = 1 To dicZellen.Keys.Max(Function(p) p.Y)
                 Dim sZeile As New List(Of String)
-                For nSpalte = 1 To dicZellen.Keys.Max(Function(p) p.X)
-                    Dim oWert As Object = Nothing
-                    dicZellen.TryGetValue(New Point(nSpalte, nZeile), oWert)
-                    sZeile.Add(CStr(oWert).Replace(vbLf, " "))
+                For nSpalte = 1 To nSpalten
+                    sZeile.Add(CStr(Cells(nZeile, nSpalte).Value).Replace(vbLf, " "))
                 Next
                 Console.WriteLine(String.Join(vbTab, sZeile))
             Next

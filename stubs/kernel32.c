@@ -13,6 +13,11 @@
 
 static int is_section(const char *line) { return line[0] == '['; }
 
+static int is_key(const char *line, const char *key, size_t key_len)
+{
+    return strncmp(line, key, key_len) == 0 && line[key_len] == '=';
+}
+
 long WritePrivateProfileStringA(const char *section, const char *key, const char *value, const char *file_name)
 {
     static char lines[MAX_LINES][MAX_LINE];
@@ -44,8 +49,8 @@ long WritePrivateProfileStringA(const char *section, const char *key, const char
     } else {
         /* The section runs until the next section, an empty line or the end of the file. */
         for (end = start + 1; end < count && lines[end][0] != '\0' && !is_section(lines[end]); end++)
-            if (strncmp(lines[end], key, key_len) == 0 && lines[end][key_len] == '=') break;
-        if (end < count && lines[end][0] != '\0' && !is_section(lines[end])) {
+            if (is_key(lines[end], key, key_len)) break;
+        if (end < count && is_key(lines[end], key, key_len)) {
             strcpy(lines[end], entry);
         } else {
             if (count + 1 > MAX_LINES) return 0;
