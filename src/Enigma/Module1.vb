@@ -336,6 +336,14 @@ Module Module1
                 System.Diagnostics.Process.Start(WebAd)
             End If
         Else
+            AbortClose = False
+            Form1.Button3.Enabled = True
+            Form1.Button4.Enabled = True
+            Form1.btnDecrypt.Enabled = True
+            Form1.txtPassD.Enabled = True
+            Form1.CheckBox2.Enabled = True
+            Form1.CheckBox01.Enabled = True
+            Form1.CheckBoxReadOnly.Enabled = True
             MsgBox("Няма въведена парола!", MsgBoxStyle.Critical, "Енигма")
         End If
     End Function

@@ -212,6 +212,7 @@ Partial Class frmVerschluesseln
         'dfMail
         '
         Me.dfMail.ContextMenuStrip = Me.ContextMenuStrip2
+        Me.dfMail.ContextMenu = Nothing
         Me.dfMail.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dfMail.Location = New System.Drawing.Point(108, 183)
         Me.dfMail.Name = "dfMail"

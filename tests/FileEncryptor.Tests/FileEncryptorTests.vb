@@ -18,6 +18,7 @@ Public Class FileEncryptorTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         frm.Dispose()
+        Directory.Delete(sOrdner, True)
     End Sub
 
     'Startet das Programm; die Registrierung, die es ohne Lizenz zeigt, wird geschlossen
@@ -166,7 +167,8 @@ Public Class FileEncryptorTests
             frm.btnDecrypt.PerformClick()
             Assert.Equal({"Няма въведена парола!"}, dlg.Meldungen)
         End Using
-        Eni_waehlen(sOrdner & "/a-txt.eni")
+        Assert.True(frm.txtPassD.Enabled AndAlso frm.btnDecrypt.Enabled)
+        Assert.False(AbortClose)
         frm.txtPassD.Text = "geheim"
         Using dlg As New Dialoge(Sub(f) f.Close(), Nothing)
             frm.btnDecrypt.PerformClick()

@@ -1,13 +1,20 @@
 Imports System.IO
+Imports System.Reflection
 
 Namespace Enigma
 Public Class PasswordManagerTests
+    Implements IDisposable
+
     Private ReadOnly sHome As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly sOrdner As String = sHome & "/Enigma/"
 
     Public Sub New()
         Directory.CreateDirectory(sOrdner)
         sSchlDirectory = sOrdner
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(sHome, True)
     End Sub
 
     'Schreibt die Schlüsseldatei so, wie das Programm sie schreibt, mit den Einträgen (App, Web, User, Pwd, Mail, Sonst)
@@ -51,6 +58,20 @@ Public Class PasswordManagerTests
                    dlg.pbOk.PerformClick()
                End Sub
     End Function
+
+    'Rechtsklick auf das Feld, dann ein Klick auf den Eintrag seines Kontextmenüs, wie mit der Maus.
+    'Öffnet sich das Kontextmenü nicht, bleibt das Feld leer. Ein eigenes Menü des Felds, das mono in
+    'context_menu hält und ContextMenu nicht zeigt, öffnete mono davor und modal: dann wird nicht geklickt.
+    Private Shared Sub Kontextmenue_waehlen(ByVal ctl As Control, ByVal tsi As ToolStripItem)
+        Dim oMenue As FieldInfo = GetType(Control).GetField("context_menu", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If oMenue IsNot Nothing AndAlso oMenue.GetValue(ctl) IsNot Nothing Then Exit Sub
+        GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {Message.Create(ctl.Handle, &H7B, ctl.Handle, New IntPtr(&H50005))})
+        If Not tsi.Owner.Visible Then Exit Sub
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, tsi.Bounds.X + 3, tsi.Bounds.Y + 3, 0)
+        For Each sEreignis In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(ToolStrip).GetMethod(sEreignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tsi.Owner, {e})
+        Next
+    End Sub
 
     Public Shared Sub Erster_Start()
         Dim dlg As New Dialoge(Neues_Kennwort("", "", ""), Nothing, Neues_Kennwort("", "geheim", "Geheim"), Nothing,
@@ -119,7 +140,7 @@ Public Class PasswordManagerTests
                                      Dim dlgNeu As frmVerschluesseln = CType(f, frmVerschluesseln)
                                      dlgNeu.dfApp.Text = "Bank"
                                      dlgNeu.dfUser.Text = "ich"
-                                     dlgNeu.dfMail.Text = "kontakt@postfach.example"
+                                     Kontextmenue_waehlen(dlgNeu.dfMail, dlgNeu.ToolStripMenuItem2)
                                      dlgNeu.dfPwdLaenge.Text = "zwölf"
                                      dlgNeu.pbPwdErzeugen.PerformClick()
                                      dlgNeu.pbSave.PerformClick()
