@@ -370,28 +370,30 @@ internal sealed class _SmallBasicProgram {
                 // an index on the turned rotor. The table lookup applies that rotor's wiring, and
                 // subtracting rightpos turns the result back into a contact on the fixed side. For
                 // example, num 3 with rightpos 2 enters at index 5, and rotor[right][5] minus 2 is
-                // passed on. Remainder by 26 after each shift keeps the running value from growing
-                // past one turn.
+                // passed on. After each shift the value is brought back to a contact from 1 to 26:
+                // 25 is added before the remainder by 26 and 1 after it, so a sum of 26 gives 26 and
+                // a difference below 1 goes round to the top, where a plain remainder would give 0
+                // or a negative index that no table holds.
                 num += (rightpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 num = Microsoft.SmallBasic.Library.Primitive.GetArrayValue(Microsoft.SmallBasic.Library.Primitive.GetArrayValue(rotor, right), num);
                 num -= (rightpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Moving from one rotor to the next is two separate shifts: the previous rotor's
                 // offset is removed and this rotor's offset is added. The net shift is midpos -
                 // rightpos, the turn of the middle rotor relative to the right one. For example,
                 // rightpos 5 and midpos 2 give a net shift of -3. Each offset is a rotor's own
                 // position, not a difference between neighbours, so neither step can be dropped.
                 num += (midpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Middle rotor wiring, applied at index num, which already includes midpos.
                 num = Microsoft.SmallBasic.Library.Primitive.GetArrayValue(Microsoft.SmallBasic.Library.Primitive.GetArrayValue(rotor, middle), num);
                 num -= (midpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Shift into the left rotor's frame: midpos has just been removed and leftpos is
                 // added.
                 num += (leftpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Left rotor wiring, the last rotor lookup before the reflector.
                 num = Microsoft.SmallBasic.Library.Primitive.GetArrayValue(Microsoft.SmallBasic.Library.Primitive.GetArrayValue(rotor, left), num);
                 // leftpos is removed before the reflector and added back right after it. This
@@ -399,7 +401,7 @@ internal sealed class _SmallBasicProgram {
                 // it. Skipping either step would make the reflector appear to turn with the left
                 // rotor.
                 num -= (leftpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Reflector lookup, indexed by contact on the housing side: it has no position,
                 // never steps, and always uses row reflect, which is 2. Every reflector row pairs
                 // numbers both ways, and no number maps to itself. For example, row 2 maps 1 to 25
@@ -409,7 +411,7 @@ internal sealed class _SmallBasicProgram {
                 // leftpos goes back on, so the return path starts in the left rotor's frame, where
                 // the inverse search expects it.
                 num += (leftpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Reset before each inverse search. xc holds the strings "true" and "false" and is
                 // compared as text, so both spellings must match exactly. If no entry in the row
                 // equals num, the loop finds nothing and num goes on unchanged.
@@ -437,11 +439,11 @@ internal sealed class _SmallBasicProgram {
                 // leftpos is removed and midpos is added. This is the reverse of the forward shift
                 // between these two rotors.
                 num -= (leftpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Adds midpos so that the next search looks for num in the middle rotor's own
                 // frame.
                 num += (midpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 xc = ((Microsoft.SmallBasic.Library.Primitive)"true");
                 i = ((Microsoft.SmallBasic.Library.Primitive)1);
                 // Inverse search over the middle rotor's row. The same first-match flag is needed,
@@ -457,11 +459,11 @@ internal sealed class _SmallBasicProgram {
                 // Backward shift from the middle rotor's frame into the right rotor's frame,
                 // mirroring the forward shift from right to middle.
                 num -= (midpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Adds rightpos so that the next search looks for num in the right rotor's own
                 // frame.
                 num += (rightpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 xc = ((Microsoft.SmallBasic.Library.Primitive)"true");
                 i = ((Microsoft.SmallBasic.Library.Primitive)1);
                 // Inverse search over the right rotor's row. After this, only the right rotor's
@@ -477,7 +479,7 @@ internal sealed class _SmallBasicProgram {
                 // Removing rightpos leaves a contact number on the fixed entry side, which is the
                 // form the plugboard pairs are stored in.
                 num -= (rightpos);
-                num = Microsoft.SmallBasic.Library.Math.Remainder(num, ((Microsoft.SmallBasic.Library.Primitive)26));
+                num = (Microsoft.SmallBasic.Library.Math.Remainder((num + ((Microsoft.SmallBasic.Library.Primitive)25)), ((Microsoft.SmallBasic.Library.Primitive)26)) + ((Microsoft.SmallBasic.Library.Primitive)1));
                 // Backward plugboard pass, after all rotors have been undone.
                 a = ((Microsoft.SmallBasic.Library.Primitive)1);
                 // The return pass goes through the same pairs in the same order 1 to 10, with the

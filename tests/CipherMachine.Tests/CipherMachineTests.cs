@@ -1,6 +1,7 @@
 using System;
 using System.IO;
 using System.Linq;
+using System.Reflection;
 using Xunit;
 
 public class CipherMachineTests {
@@ -15,6 +16,10 @@ public class CipherMachineTests {
         TextWriter oldOut = Console.Out;
         Console.SetIn(input);
         Console.SetOut(output);
+        // A new start of the program: its fields, the stored output letters among them, are empty.
+        foreach (FieldInfo field in typeof(_SmallBasicProgram).GetFields(BindingFlags.NonPublic | BindingFlags.Static)) {
+            field.SetValue(null, null);
+        }
         try {
             _SmallBasicProgram._Main();
         } finally {
@@ -40,5 +45,12 @@ public class CipherMachineTests {
     public void The_same_settings_turn_the_cipher_back_into_the_plain_text() {
         string cipher = Encipher("A", "B", "C");
         Assert.Equal("ABC", Encipher(cipher.Select(c => c.ToString()).ToArray()));
+        // Four rounds of the alphabet take sums of contact and offset to 26 and past it, and
+        // differences below 1: every letter still comes back, and none enciphers to itself.
+        string[] plain = Enumerable.Repeat(Enumerable.Range('A', 26).Select(c => ((char)c).ToString()), 4).SelectMany(l => l).ToArray();
+        cipher = Encipher(plain);
+        Assert.Equal(plain.Length, cipher.Length);
+        Assert.DoesNotContain(plain.Select((p, n) => p[0] == cipher[n]), same => same);
+        Assert.Equal(string.Concat(plain), Encipher(cipher.Select(c => c.ToString()).ToArray()));
     }
 }
