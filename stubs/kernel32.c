@@ -18,7 +18,7 @@ static int is_key(const char *line, const char *key, size_t key_len)
     return strncmp(line, key, key_len) == 0 && line[key_len] == '=';
 }
 
-long WritePrivateProfileStringA(const char *section, const char *key, const char *value, const char *file_name)
+int WritePrivateProfileStringA(const char *section, const char *key, const char *value, const char *file_name)
 {
     static char lines[MAX_LINES][MAX_LINE];
     char path[4096], header[MAX_LINE], entry[MAX_LINE];

@@ -247,16 +247,19 @@ Module Module1
                 DeleteDamagedFile()
                 MsgBox("Паролата за този файл е невалидна!", MsgBoxStyle.Exclamation, "Енигма")
             Else
-                Form1.ProgressBar2.Value = 0
+                Form1.ProgressBar1.Value = 0
                 Form1.ToolStripStatusLabel2.Visible = False
-                Form1.Button4.Enabled = True
-                Form1.btnDecrypt.Enabled = True
-                Form1.Button3.Enabled = True
-                Form1.txtPassD.Enabled = True
-                Form1.CheckBox2.Enabled = True
-                Form1.CheckBoxReadOnly.Enabled = True
+                Form1.Button2.Enabled = True
+                Form1.btnEncrypt.Enabled = True
+                Form1.Button1.Enabled = True
+                Form1.txtPass1.Enabled = True
+                Form1.txtPass2.Enabled = True
+                Form1.CheckBox1.Enabled = True
+                Form1.CheckBoxDelete.Enabled = True
+                Form1.CheckBox00.Enabled = True
+                Form1.CheckBoxReadOnlyEN.Enabled = True
                 AbortClose = False
-                DeleteDamagedFile()
+                If System.IO.File.Exists(GetNameOpenE2) = True Then System.IO.File.Delete(GetNameOpenE2)
                 MsgBox("Грешка!", MsgBoxStyle.Exclamation, "Енигма")
             End If
         End Try

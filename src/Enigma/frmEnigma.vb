@@ -6,6 +6,7 @@ Public Class frmEnigma
     Dim Timer1 As New Timer
     Dim nRowIndex As Integer = 0
     Dim nColIndex As Integer = 0
+    Dim ntfy As NotifyIcon
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim loops As Integer
@@ -246,6 +247,7 @@ Public Class frmEnigma
             e.HasMorePages = False
             iNextChar = 0
         End If
+        pthReportBody.Dispose()
     End Sub
 
     Private Sub pbExcelExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbExcelExport.Click
@@ -548,6 +550,7 @@ Err_pbExcelExport_Click:
             FileClose(nFile)
 
         Catch ex As Exception
+            FileClose(nFile)
             MessageBox.Show(ex.Message, "Sub: SchlDatei_Create / ErrorNr: " & Err.Number & " / ErrorSource: " & ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
             bError = True
         End Try
@@ -555,7 +558,6 @@ Err_pbExcelExport_Click:
 
     Private Sub PwdClippbord_Copy()
         Dim cellMain As DataGridViewCell
-        Dim ntfy As NotifyIcon
         Debug.WriteLine("dgvKlarText_CellClick")
 
         If nRowIndex = -1 Then Exit Sub
@@ -567,6 +569,7 @@ Err_pbExcelExport_Click:
 
         Clipboard.SetText(cellMain.Value.ToString)
 
+        If Not ntfy Is Nothing Then ntfy.Dispose()
         ntfy = New NotifyIcon()
         ntfy.Icon = SystemIcons.Information
         ntfy.Visible = True
@@ -606,7 +609,9 @@ Err_pbExcelExport_Click:
             FileClose(nFile)
 
         Catch ex As Exception
+            FileClose(nFile)
             MessageBox.Show(ex.Message, "Sub: StartPwd_Read / ErrorNr: " & Err.Number & " / ErrorSource: " & ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            bError = True
         End Try
     End Sub
 
@@ -800,7 +805,13 @@ Err_Eintrag_Neu:
             FileClose(nFile)
 
         Catch ex As Exception
+            'Ist das Original schon gelöscht, kommt die Sicherungskopie an seine Stelle
+            If nFile <> 0 Then
+                FileClose(nFile)
+                File.Copy(sSchlDirectory & "EnigmaSich.txt", sSchlDirectory & "Enigma.txt", True)
+            End If
             MessageBox.Show(ex.Message, "Sub: SchlDatei_Del_Write / ErrorNr: " & Err.Number & " / ErrorSource: " & ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            bError = True
         End Try
     End Sub
 
@@ -1006,6 +1017,7 @@ Err_SchluesselFile_Lesen:
     Private Sub frmEnigma_Closed(sender As Object, e As System.EventArgs) Handles Me.Closed
 
         Try
+            If Not ntfy Is Nothing Then ntfy.Dispose()
             If Me.Height <= 40 Then
                 Exit Sub
             End If

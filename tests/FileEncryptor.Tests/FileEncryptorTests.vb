@@ -120,6 +120,23 @@ Public Class FileEncryptorTests
         Assert.NotEqual(aInhalt, File.ReadAllBytes(sOrdner & "/a-txt.eni").Take(aInhalt.Length))
         Assert.Equal({"Файла a-txt.eni беше успешно декриптиран!"}, Hinter_der_Lizenz(sOrdner & "/a-txt.eni", sDatei, "geheim", 2))
         Assert.Equal(aInhalt, File.ReadAllBytes(sDatei))
+        'Scheitert das Verschlüsseln, weil der gewählte Ordner fehlt, gehen die Felder des Verschlüsselns
+        'wieder, und die eben entschlüsselte Datei bleibt
+        Dim sAnders As String = Directory.CreateDirectory(sOrdner & "/anders").FullName
+        Datei_waehlen(sDatei)
+        frm.FolderBrowserDialog1.SelectedPath = sAnders
+        Using dlg As New Dialoge(AddressOf Ordner_OK)
+            frm.Button2.PerformClick()
+        End Using
+        Directory.Delete(sAnders)
+        frm.txtPass1.Text = "geheim"
+        frm.txtPass2.Text = "geheim"
+        Using dlg As New Dialoge(Nothing)
+            frm.btnEncrypt.PerformClick()
+            Assert.Equal({"Грешка!"}, dlg.Meldungen)
+        End Using
+        Assert.True(frm.btnEncrypt.Enabled AndAlso frm.Button1.Enabled AndAlso frm.txtPass1.Enabled AndAlso frm.CheckBoxDelete.Enabled)
+        Assert.Equal(aInhalt, File.ReadAllBytes(sDatei))
     End Sub
 
     <Fact>

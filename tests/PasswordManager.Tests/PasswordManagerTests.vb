@@ -110,12 +110,20 @@ Public Class PasswordManagerTests
         Application.Run(New frmEnigma)
     End Sub
 
+    Public Shared Sub Ohne_Kennwort()
+        Dim dlg As New Dialoge(Nothing, Kennwort(""))
+        Application.Run(New frmEnigma)
+    End Sub
+
     <Fact>
     Public Sub Drei_falsche_Kennwoerter_oder_Abbrechen_beenden_das_Programm()
         Schluessel_Anlegen("geheim")
         Dim sAusgabe As String = Start("Dreimal_falsch", sHome)
         Assert.Equal(3, sAusgabe.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Count(Function(s) s = "Kennwort falsch"))
         Assert.Equal("", Start("Abbrechen", sHome))
+        'Eine leere Schlüsseldatei meldet den Fehler und beendet das Programm, statt ein leeres Kennwort anzunehmen
+        File.WriteAllText(sOrdner & sSchlDatei, "")
+        Assert.NotEqual("", Start("Ohne_Kennwort", sHome))
     End Sub
 
     <Fact>
