@@ -48,6 +48,17 @@ Public Class FileEncryptorTests
         End Using
     End Sub
 
+    'Wählt die Datei und für die verschlüsselte Datei den neuen Ordner "anders"; gibt dessen Pfad zurück
+    Private Function Anderer_Ordner_gewaehlt() As String
+        Dim sAnders As String = Directory.CreateDirectory(sOrdner & "/anders").FullName
+        Datei_waehlen(sDatei)
+        frm.FolderBrowserDialog1.SelectedPath = sAnders
+        Using dlg As New Dialoge(AddressOf Ordner_OK)
+            frm.Button2.PerformClick()
+        End Using
+        Return sAnders
+    End Function
+
     Private Sub Eni_waehlen(ByVal sPfad As String)
         frm.TabControl1.SelectedTab = frm.TabPage2
         Using dlg As New Dialoge(Datei(sPfad))
@@ -80,12 +91,7 @@ Public Class FileEncryptorTests
 
     <Fact>
     Public Sub Ein_anderer_Ordner_fuer_die_verschluesselte_Datei_nur_ausserhalb_der_Wurzel()
-        Dim sAnders As String = Directory.CreateDirectory(sOrdner & "/anders").FullName
-        Datei_waehlen(sDatei)
-        frm.FolderBrowserDialog1.SelectedPath = sAnders
-        Using dlg As New Dialoge(AddressOf Ordner_OK)
-            frm.Button2.PerformClick()
-        End Using
+        Dim sAnders As String = Anderer_Ordner_gewaehlt()
         Assert.Equal(sAnders & "\a-txt.eni", frm.txtTarget2.Text)
         frm.FolderBrowserDialog1.SelectedPath = "/"
         Using dlg As New Dialoge(AddressOf Ordner_OK, Nothing)
@@ -122,13 +128,7 @@ Public Class FileEncryptorTests
         Assert.Equal(aInhalt, File.ReadAllBytes(sDatei))
         'Scheitert das Verschlüsseln, weil der gewählte Ordner fehlt, gehen die Felder des Verschlüsselns
         'wieder, und die eben entschlüsselte Datei bleibt
-        Dim sAnders As String = Directory.CreateDirectory(sOrdner & "/anders").FullName
-        Datei_waehlen(sDatei)
-        frm.FolderBrowserDialog1.SelectedPath = sAnders
-        Using dlg As New Dialoge(AddressOf Ordner_OK)
-            frm.Button2.PerformClick()
-        End Using
-        Directory.Delete(sAnders)
+        Directory.Delete(Anderer_Ordner_gewaehlt())
         frm.txtPass1.Text = "geheim"
         frm.txtPass2.Text = "geheim"
         Using dlg As New Dialoge(Nothing)
