@@ -968,7 +968,7 @@ Err_SchluesselFile_Lesen:
         sKeyWord = ""
 
 
-        For n = 0 To 99
+        For n = 0 To Len(sZeile)
             nLieferant = Val(Mid(sZeile, nPosFrom, nPosTo - nPosFrom))
 
             nLieferant = nLieferant / A
@@ -981,7 +981,7 @@ Err_SchluesselFile_Lesen:
             nLieferant = nLieferant - n - 12
 
 
-            sKeyWord = sKeyWord & Chr(nLieferant)
+            sKeyWord = sKeyWord & ChrW(nLieferant)
             nPosFrom = nPosTo + 1
             nPosTo = InStr(nPosTo + 1, sZeile, "|")
             If nPosTo = 0 Then Exit For

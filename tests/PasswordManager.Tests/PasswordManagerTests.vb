@@ -98,6 +98,16 @@ Public Class PasswordManagerTests
         Assert.Equal({"Bank"}, Spalte(frm, 0))
         Assert.Equal({"1234"}, Spalte(frm, 4))
         frm.Close()
+        'Zeichen über 255 und Werte über 100 Zeichen kommen unverändert zurück, auch im Master Kennwort
+        Dim sLang As String = "https://bank.example/" & New String("x"c, 120)
+        Schluessel_Anlegen("Пароль€", {"Банк", sLang, "ich", "12€4", "leer", "leer"})
+        Assert.Contains("Банк" & vbTab & sLang & vbTab & "ich" & vbTab & vbTab & "12€4" & vbTab & vbLf, Start("Sonderzeichen", sHome))
+    End Sub
+
+    Public Shared Sub Sonderzeichen()
+        Dim frm As frmEnigma = Anmelden("Пароль€")
+        Console.WriteLine(String.Join(vbTab, Enumerable.Range(0, 6).Select(Function(n) Spalte(frm, n)(0))))
+        frm.Close()
     End Sub
 
     Public Shared Sub Dreimal_falsch()
