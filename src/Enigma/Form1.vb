@@ -2,7 +2,7 @@ Imports System.IO
 
 Namespace Enigma
 Public Class Form1
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEncrypt.Click
+    Private Sub btnEncrypt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEncrypt.Click
         ' Both fields must be non-empty. If either is blank, nothing happens and no message is
         ' shown. If both are filled but differ, the mismatch message appears.
         If txtPass1.Text <> "" And txtPass2.Text <> "" Then
@@ -183,7 +183,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim FilePos As Point
         ' MousePosition is in screen coordinates. Subtracting the form's location makes the point
         ' relative to the form before it is passed to Show(Me, ...).

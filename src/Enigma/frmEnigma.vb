@@ -8,7 +8,7 @@ Public Class frmEnigma
     Dim nColIndex As Integer = 0
     Dim ntfy As NotifyIcon
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmEnigma_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim loops As Integer
         Dim dlg As frmPwdEingeben
         Dim dlgStartPwd As frmStartPwdCreate
