@@ -14,7 +14,7 @@ Public Class frmEnigma
         Dim dlgStartPwd As frmStartPwdCreate
 
 
-        If System.IO.File.Exists(sSchlDirectory & "Enigma.txt") = False Then
+        If System.IO.File.Exists(sSchlDirectory & sSchlDatei) = False Then
             dlgStartPwd = New frmStartPwdCreate
             dlgStartPwd.Tag = "Master Kennwort neu"
             If dlgStartPwd.ShowDialog = System.Windows.Forms.DialogResult.OK Then
@@ -542,11 +542,11 @@ Err_pbExcelExport_Click:
 
         Try
             Directory.CreateDirectory(sSchlDirectory)
-            FileOpen(nFile, sSchlDirectory & "Enigma.txt", OpenMode.Append)
-            PrintLine(nFile, Wert_Verschluesseln(sPwdMain, 3.456))
-            PrintLine(nFile, Wert_Verschluesseln(sFaktor1, 4.921))
-            PrintLine(nFile, Wert_Verschluesseln(sFaktor2, 6.178))
-            PrintLine(nFile, Wert_Verschluesseln(sFaktor3, 7.576))
+            FileOpen(nFile, sSchlDirectory & sSchlDatei, OpenMode.Append)
+            PrintLine(nFile, Wert_Verschluesseln(sPwdMain, nFaktor00))
+            PrintLine(nFile, Wert_Verschluesseln(sFaktor1, nFaktor01))
+            PrintLine(nFile, Wert_Verschluesseln(sFaktor2, nFaktor02))
+            PrintLine(nFile, Wert_Verschluesseln(sFaktor3, nFaktor03))
             FileClose(nFile)
 
         Catch ex As Exception
@@ -588,22 +588,22 @@ Err_pbExcelExport_Click:
 
         nFile = FreeFile()
         Try
-            FileOpen(nFile, sSchlDirectory & "Enigma.txt", OpenMode.Input)
+            FileOpen(nFile, sSchlDirectory & sSchlDatei, OpenMode.Input)
             sWert = LineInput(nFile)
             sWert = sWert.Replace(",", ".")
-            sStartPwd = Wert_Entschluesseln(sWert, 3.456)
+            sStartPwd = Wert_Entschluesseln(sWert, nFaktor00)
 
             sWert = LineInput(nFile)
             sWert = sWert.Replace(",", ".")
-            nFaktor1 = CDbl(Wert_Entschluesseln(sWert, 4.921))
+            nFaktor1 = CDbl(Wert_Entschluesseln(sWert, nFaktor01))
 
             sWert = LineInput(nFile)
             sWert = sWert.Replace(",", ".")
-            nFaktor2 = CDbl(Wert_Entschluesseln(sWert, 6.178))
+            nFaktor2 = CDbl(Wert_Entschluesseln(sWert, nFaktor02))
 
             sWert = LineInput(nFile)
             sWert = sWert.Replace(",", ".")
-            nFaktor3 = CDbl(Wert_Entschluesseln(sWert, 7.576))
+            nFaktor3 = CDbl(Wert_Entschluesseln(sWert, nFaktor03))
 
 
             FileClose(nFile)
@@ -645,7 +645,7 @@ Err_pbExcelExport_Click:
             If sMail = "" Then sMail = "leer"
             If sSonst = "" Then sSonst = "leer"
 
-            FileOpen(nFile, sSchlDirectory & "Enigma.txt", OpenMode.Append)
+            FileOpen(nFile, sSchlDirectory & sSchlDatei, OpenMode.Append)
             sApp = Wert_Verschluesseln(sApp, nFaktor1)
             sWeb = Wert_Verschluesseln(sWeb, nFaktor2)
             sUser = Wert_Verschluesseln(sUser, nFaktor2)
@@ -752,16 +752,16 @@ Err_Eintrag_Neu:
                 File.Delete(sSchlDirectory & "EnigmaSich.txt")
             End If
             'Sicherungskopie anlegen
-            File.Copy((sSchlDirectory & "Enigma.txt"), sSchlDirectory & "EnigmaSich.txt")
+            File.Copy((sSchlDirectory & sSchlDatei), sSchlDirectory & "EnigmaSich.txt")
             'Originalfile löschen
-            File.Delete(sSchlDirectory & "Enigma.txt")
+            File.Delete(sSchlDirectory & sSchlDatei)
             'Originalfile neu anlegen
             nFile = FreeFile()
-            FileOpen(nFile, sSchlDirectory & "Enigma.txt", OpenMode.Append)
-            PrintLine(nFile, Wert_Verschluesseln(sStartPwd, 3.456))
-            PrintLine(nFile, Wert_Verschluesseln(CStr(nFaktor1), 4.921))
-            PrintLine(nFile, Wert_Verschluesseln(CStr(nFaktor2), 6.178))
-            PrintLine(nFile, Wert_Verschluesseln(CStr(nFaktor3), 7.576))
+            FileOpen(nFile, sSchlDirectory & sSchlDatei, OpenMode.Append)
+            PrintLine(nFile, Wert_Verschluesseln(sStartPwd, nFaktor00))
+            PrintLine(nFile, Wert_Verschluesseln(CStr(nFaktor1), nFaktor01))
+            PrintLine(nFile, Wert_Verschluesseln(CStr(nFaktor2), nFaktor02))
+            PrintLine(nFile, Wert_Verschluesseln(CStr(nFaktor3), nFaktor03))
 
             '
             'sortierte Liste erstellen
@@ -808,7 +808,7 @@ Err_Eintrag_Neu:
             'Ist das Original schon gelöscht, kommt die Sicherungskopie an seine Stelle
             If nFile <> 0 Then
                 FileClose(nFile)
-                File.Copy(sSchlDirectory & "EnigmaSich.txt", sSchlDirectory & "Enigma.txt", True)
+                File.Copy(sSchlDirectory & "EnigmaSich.txt", sSchlDirectory & sSchlDatei, True)
             End If
             MessageBox.Show(ex.Message, "Sub: SchlDatei_Del_Write / ErrorNr: " & Err.Number & " / ErrorSource: " & ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
             bError = True
@@ -836,7 +836,7 @@ Err_Eintrag_Neu:
         On Error GoTo Err_SchluesselFile_Lesen
 
         nFile = FreeFile()
-        FileOpen(nFile, sSchlDirectory & "Enigma.txt", OpenMode.Input)
+        FileOpen(nFile, sSchlDirectory & sSchlDatei, OpenMode.Input)
         dsEnigma.Tables(0).Clear()
         dgvKlarText.Rows.Clear()
 
@@ -1001,16 +1001,16 @@ Err_SchluesselFile_Lesen:
         '
         'Vorgaben für Fenster EnigmaFenster
         '
-        oProfileString_Get("Enigma", "FensterHoehe", "490", sWert, sSchlDirectory, "Enigma.ini", 0, "")
+        oProfileString_Get("Enigma", "FensterHoehe", "490", sWert, sSchlDirectory, sIniDatei, 0, "")
         Me.Height = CInt(sWert)
-        oProfileString_Get("Enigma", "FensterBreite", "550", sWert, sSchlDirectory, "Enigma.ini", 0, "")
+        oProfileString_Get("Enigma", "FensterBreite", "550", sWert, sSchlDirectory, sIniDatei, 0, "")
         Me.Width = CInt(sWert)
 
         Me.Location = New System.Drawing.Point( _
                                            oProfileString_Get("Enigma", "frmMainLocationX", _
-                                             "0", sWert, sSchlDirectory, "Enigma.ini", 0, ""), _
+                                             "0", sWert, sSchlDirectory, sIniDatei, 0, ""), _
                                            oProfileString_Get("Enigma", "frmMainLocationY", _
-                                             "0", sWert, sSchlDirectory, "Enigma.ini", 0, ""))
+                                             "0", sWert, sSchlDirectory, sIniDatei, 0, ""))
 
     End Sub
 
@@ -1025,14 +1025,14 @@ Err_SchluesselFile_Lesen:
             '
             'Höhe des Fenster sichern
             '
-            WritePrivateProfileString("Enigma", "FensterHoehe", Me.Height.ToString, sSchlDirectory & "Enigma.ini")
+            WritePrivateProfileString("Enigma", "FensterHoehe", Me.Height.ToString, sSchlDirectory & sIniDatei)
             '
             'Breite des Fenster sichern
             '
-            WritePrivateProfileString("Enigma", "FensterBreite", Me.Width.ToString, sSchlDirectory & "Enigma.ini")
+            WritePrivateProfileString("Enigma", "FensterBreite", Me.Width.ToString, sSchlDirectory & sIniDatei)
 
-            WritePrivateProfileString("Enigma", "frmMainLocationX", Me.Location.X.ToString, sSchlDirectory & "Enigma.ini")
-            WritePrivateProfileString("Enigma", "frmMainLocationY", Me.Location.Y.ToString, sSchlDirectory & "Enigma.ini")
+            WritePrivateProfileString("Enigma", "frmMainLocationX", Me.Location.X.ToString, sSchlDirectory & sIniDatei)
+            WritePrivateProfileString("Enigma", "frmMainLocationY", Me.Location.Y.ToString, sSchlDirectory & sIniDatei)
 
         Catch
         End Try
