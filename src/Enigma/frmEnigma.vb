@@ -396,11 +396,11 @@ Public Class frmEnigma
 
 Err_pbExcelExport_Click:
 
-        Select Case Err.Number - (-2)
+        Select Case Err.Number
 
-            Case 0
+            Case -2
                 MsgBox("Keine Daten vorhanden", MsgBoxStyle.Question Or MsgBoxStyle.OkOnly, "Sub pbExcelExport_Click Error " & Err.Number)
-            Case 2
+            Case 0
                 MsgBox("Excel konnte nicht gestartet werden", MsgBoxStyle.Question, "Sub pbExcelExport_Click Error " & Err.Number)
             Case Else
                 MsgBox(Err.Description, MsgBoxStyle.Question Or MsgBoxStyle.OkOnly, "Sub pbExcelExport_Click Error " & Err.Number)
