@@ -33,9 +33,9 @@ Public Class frmStartPwdCreate
       Me.lbPwdAlt.Visible = False
       Me.dfPwdStartAlt.Visible = False
       Me.rnd1()
-      Me.dfFaktor1.Text = CType(mPublicVar.nFaktor1.ToString, String)
-      Me.dfFaktor2.Text = CType(mPublicVar.nFaktor2.ToString, String)
-      Me.dfFaktor3.Text = CType(mPublicVar.nFaktor3.ToString, String)
+      Me.dfFaktor1.Text = mPublicVar.nFaktor1.ToString
+      Me.dfFaktor2.Text = mPublicVar.nFaktor2.ToString
+      Me.dfFaktor3.Text = mPublicVar.nFaktor3.ToString
     End If
 
   End Sub

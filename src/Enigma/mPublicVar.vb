@@ -27,12 +27,10 @@ Module mPublicVar
     Private dc5 As DataColumn = dt.Columns.Add("Sonst", GetType(String))
 
     Public Function Wert_Verschluesseln(ByVal sWert As String, ByVal A As Double) As String
-        Dim sBuffer As String
         Dim sErg As String
         Dim varS As String
         Dim nZ As Integer
         Dim i As Double
-        sBuffer = ""
         sErg = ""
         nZ = 0
         Do
@@ -51,8 +49,7 @@ Module mPublicVar
             sErg = sErg & i.ToString & "|"
             nZ = nZ + 1
         Loop
-        sBuffer = sErg
-        Wert_Verschluesseln = sBuffer
+        Wert_Verschluesseln = sErg
     End Function
 
     'Lesen der Entries
